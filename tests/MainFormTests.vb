@@ -10,6 +10,7 @@ Public Class MainFormTests
     Implements IDisposable
 
     Private ReadOnly Messages As New List(Of String)
+    Private ReadOnly DataFile As String = Path.GetTempFileName()
     Private WithEvents Closer As New Timer With {.Interval = 20, .Enabled = True}
 
     Private Sub Closer_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Closer.Tick
@@ -23,6 +24,7 @@ Public Class MainFormTests
 
     Public Sub Dispose() Implements IDisposable.Dispose
         Closer.Dispose()
+        File.Delete(DataFile)
     End Sub
 
     Private Const Computer As String =
@@ -32,14 +34,13 @@ Public Class MainFormTests
         "[Win32_PhysicalMemory]" & vbLf & "Capacity=1073741824" & vbLf & "MemoryType=21" & vbLf &
         "[Win32_VideoController]" & vbLf & "Name=Test VGA" & vbLf & "AdapterRAM=268435456" & vbLf
 
-    ''' <summary>Points the stand-in at a new file holding data.</summary>
-    Private Shared Sub UseData(ByVal data As String)
-        Dim file As String = Path.GetTempFileName()
-        IO.File.WriteAllText(file, data)
-        Environment.SetEnvironmentVariable("WMI_DATA", file)
+    ''' <summary>Points the stand-in at a file holding data.</summary>
+    Private Sub UseData(ByVal data As String)
+        File.WriteAllText(DataFile, data)
+        Environment.SetEnvironmentVariable("WMI_DATA", DataFile)
     End Sub
 
-    Private Shared Function ShowMainForm(ByVal data As String) As MainForm
+    Private Function ShowMainForm(ByVal data As String) As MainForm
         UseData(data)
         Dim form As New MainForm()
         form.Show()
