@@ -93,7 +93,7 @@ Public Class MainForm
         ' Reset first, so a failed read leaves 0 for the compare.
         LocalRAM = 0
         Dim strCapacity As String = 0
-        Dim strRamType As String = Nothing
+        Dim strRamType As String = 0
 
         Try
             Dim moSearcher As New ManagementObjectSearcher("SELECT * FROM Win32_PhysicalMemory")
@@ -110,7 +110,7 @@ Public Class MainForm
 
             If strRamType.ToString = 21 Then
                 tvCollection.Nodes(2).Nodes(1).Text = "Type: DDR2"
-            ElseIf strRamType.ToString = 1 Then
+            ElseIf strRamType.ToString = 24 Then
                 tvCollection.Nodes(2).Nodes(1).Text = "Type: DDR3"
             Else
                 tvCollection.Nodes(2).Nodes(1).Text = "Type: Unknown"
@@ -271,27 +271,27 @@ Public Class MainForm
             WinVGA = 128
             WinHDD = 40
         ElseIf cbWindowsEdition.Text = "Windows 7 Home Basic" Then
-            WinCPU = 1024
+            WinCPU = 1000
             WinVGA = 128
             WinRAM = 1024
             WinHDD = 16
         ElseIf cbWindowsEdition.Text = "Windows 7 Home Premium" Then
-            WinCPU = 1024
+            WinCPU = 1000
             WinVGA = 128
             WinRAM = 1024
             WinHDD = 16
         ElseIf cbWindowsEdition.Text = "Windows 7 Professional" Then
-            WinCPU = 1024
+            WinCPU = 1000
             WinVGA = 128
             WinRAM = 1024
             WinHDD = 16
         ElseIf cbWindowsEdition.Text = "Windows 7 Enterprise" Then
-            WinCPU = 1024
+            WinCPU = 1000
             WinVGA = 128
             WinRAM = 1024
             WinHDD = 16
         ElseIf cbWindowsEdition.Text = "Windows 7 Ultimate" Then
-            WinCPU = 1024
+            WinCPU = 1000
             WinVGA = 128
             WinRAM = 1024
             WinHDD = 16
@@ -400,6 +400,8 @@ Public Class MainForm
         z = New SolidBrush(Color.White)
 
         e.Graphics.FillRectangle(z, y)
+
+        z.Dispose()
 
     End Sub
 
