@@ -104,13 +104,13 @@ Public Class MainForm
                 strRamType = moReturn.GetPropertyValue("MemoryType").ToString
             Next moReturn
             ' Bytes to MB. For example, 4294967296 bytes / 1024 / 1024 = 4096 MB.
-            LocalRAM = Math.Round(Math.Round(Convert.ToDouble(Val(strCapacity.ToString)) / 1024 / 1024, 2))
+            LocalRAM = Math.Round(Math.Round(Val(strCapacity) / 1024 / 1024, 2))
 
             tvCollection.Nodes(2).Nodes(0).Text = "Size: " & LocalRAM & " MB"
 
-            If strRamType.ToString = 21 Then
+            If strRamType = 21 Then
                 tvCollection.Nodes(2).Nodes(1).Text = "Type: DDR2"
-            ElseIf strRamType.ToString = 24 Then
+            ElseIf strRamType = 24 Then
                 tvCollection.Nodes(2).Nodes(1).Text = "Type: DDR3"
             Else
                 tvCollection.Nodes(2).Nodes(1).Text = "Type: Unknown"
@@ -145,7 +145,7 @@ Public Class MainForm
                         ' Per-drive label in GB with two decimals. For example, 500107862016 bytes
                         ' gives "465.76 GB".
                         strDriveSize = Format(siDrive.TotalSize / 1024 / 1024 / 1024, "#0.00") & " GB"
-                        Dim tNode As New TreeNode(siDrive.VolumeLabel.ToString & " (" & strDriveSize & ")")
+                        Dim tNode As New TreeNode(siDrive.VolumeLabel & " (" & strDriveSize & ")")
                         tNode.StateImageIndex = 11
                         Dim tSubNode As TreeNode = tNode
                         ' Drive nodes are appended after the "Total Size" node, so Nodes(0) stays
@@ -196,7 +196,7 @@ Public Class MainForm
             tvCollection.Nodes(4).Nodes(0).Text = "Name: " & strName
 
             ' AdapterRAM is in bytes. For example, 1073741824 gives 1024 MB.
-            LocalVGA = Math.Round(Math.Round(Convert.ToDouble(Val(strRAM.ToString)) / 1024 / 1024, 2))
+            LocalVGA = Math.Round(Math.Round(Val(strRAM.ToString) / 1024 / 1024, 2))
 
             tvCollection.Nodes(4).Nodes(1).Text = "RAM: " & LocalVGA & " MB"
 
@@ -312,7 +312,7 @@ Public Class MainForm
         ' Meeting the minimum exactly counts as compatible. The image keys must match names in
         ' imgLst.
         If LocalCPU >= WinCPU Then
-            Dim itCPU As New ListViewItem("Processor") With {.ImageKey = "compatible.png".ToString}
+            Dim itCPU As New ListViewItem("Processor") With {.ImageKey = "compatible.png"}
             With itCPU
                 .SubItems.Add(LocalCPU & " MHz")
                 .SubItems.Add(WinCPU & " MHz")
@@ -320,7 +320,7 @@ Public Class MainForm
             End With
             lstCollection.Items.Add(itCPU)
         Else
-            Dim itCPU As New ListViewItem("Processor") With {.ImageKey = "incompatible.png".ToString}
+            Dim itCPU As New ListViewItem("Processor") With {.ImageKey = "incompatible.png"}
             With itCPU
                 .SubItems.Add(LocalCPU & " MHz")
                 .SubItems.Add(WinCPU & " MHz")
@@ -330,7 +330,7 @@ Public Class MainForm
         End If
 
         If LocalRAM >= WinRAM Then
-            Dim itRAM As New ListViewItem("RAM Memory") With {.ImageKey = "compatible.png".ToString}
+            Dim itRAM As New ListViewItem("RAM Memory") With {.ImageKey = "compatible.png"}
             With itRAM
                 .SubItems.Add(LocalRAM & " MB")
                 .SubItems.Add(WinRAM & " MB")
@@ -338,7 +338,7 @@ Public Class MainForm
             End With
             lstCollection.Items.Add(itRAM)
         Else
-            Dim itRAM As New ListViewItem("RAM Memory") With {.ImageKey = "incompatible.png".ToString}
+            Dim itRAM As New ListViewItem("RAM Memory") With {.ImageKey = "incompatible.png"}
             With itRAM
                 .SubItems.Add(LocalRAM & " MB")
                 .SubItems.Add(WinRAM & " MB")
@@ -348,7 +348,7 @@ Public Class MainForm
         End If
 
         If LocalVGA >= WinVGA Then
-            Dim itVGA As New ListViewItem("Video RAM") With {.ImageKey = "compatible.png".ToString}
+            Dim itVGA As New ListViewItem("Video RAM") With {.ImageKey = "compatible.png"}
             With itVGA
                 .SubItems.Add(LocalVGA & " MB")
                 .SubItems.Add(WinVGA & " MB")
@@ -356,7 +356,7 @@ Public Class MainForm
             End With
             lstCollection.Items.Add(itVGA)
         Else
-            Dim itVGA As New ListViewItem("Video RAM") With {.ImageKey = "incompatible.png".ToString}
+            Dim itVGA As New ListViewItem("Video RAM") With {.ImageKey = "incompatible.png"}
             With itVGA
                 .SubItems.Add(LocalVGA & " MB")
                 .SubItems.Add(WinVGA & " MB")
@@ -366,7 +366,7 @@ Public Class MainForm
         End If
 
         If LocalHDD >= WinHDD Then
-            Dim itHDD As New ListViewItem("Hard-Disk") With {.ImageKey = "compatible.png".ToString}
+            Dim itHDD As New ListViewItem("Hard-Disk") With {.ImageKey = "compatible.png"}
             With itHDD
                 .SubItems.Add(LocalHDD & " GB")
                 .SubItems.Add(WinHDD & " GB")
@@ -374,7 +374,7 @@ Public Class MainForm
             End With
             lstCollection.Items.Add(itHDD)
         Else
-            Dim itHDD As New ListViewItem("Hard-Disk") With {.ImageKey = "incompatible.png".ToString}
+            Dim itHDD As New ListViewItem("Hard-Disk") With {.ImageKey = "incompatible.png"}
             With itHDD
                 .SubItems.Add(LocalHDD & " GB")
                 .SubItems.Add(WinHDD & " GB")
