@@ -147,10 +147,9 @@ Public Class MainForm
                         strDriveSize = Format(siDrive.TotalSize / 1024 / 1024 / 1024, "#0.00") & " GB"
                         Dim tNode As New TreeNode(siDrive.VolumeLabel & " (" & strDriveSize & ")")
                         tNode.StateImageIndex = 11
-                        Dim tSubNode As TreeNode = tNode
                         ' Drive nodes are appended after the "Total Size" node, so Nodes(0) stays
                         ' the total line.
-                        tvCollection.Nodes(3).Nodes.Add(tSubNode)
+                        tvCollection.Nodes(3).Nodes.Add(tNode)
                     End If
                 End If
             Next siDrive
