@@ -386,21 +386,21 @@ Public Class MainForm
 
     Private Sub tbPanel_DrawItem(ByVal sender As System.Object, ByVal e As System.Windows.Forms.DrawItemEventArgs) Handles tbPanel.DrawItem
 
-        Dim x As Rectangle
+        Dim rcLastTab As Rectangle
 
-        x = Me.tbPanel.GetTabRect(Me.tbPanel.TabPages.Count - 1)
+        rcLastTab = Me.tbPanel.GetTabRect(Me.tbPanel.TabPages.Count - 1)
 
-        Dim y As RectangleF
+        Dim rcBesideTabs As RectangleF
 
-        y = New RectangleF(x.X + x.Width, x.Y - 5, tbPanel.Width - (x.X + x.Width), x.Height + 5)
+        rcBesideTabs = New RectangleF(rcLastTab.X + rcLastTab.Width, rcLastTab.Y - 5, tbPanel.Width - (rcLastTab.X + rcLastTab.Width), rcLastTab.Height + 5)
 
-        Dim z As Brush
+        Dim brWhite As Brush
 
-        z = New SolidBrush(Color.White)
+        brWhite = New SolidBrush(Color.White)
 
-        e.Graphics.FillRectangle(z, y)
+        e.Graphics.FillRectangle(brWhite, rcBesideTabs)
 
-        z.Dispose()
+        brWhite.Dispose()
 
     End Sub
 
